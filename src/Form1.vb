@@ -568,7 +568,7 @@ Public Class Form1
         Dim tytul_dok As String
 
         tytul_dok = IIf(CheckBox_NieWyslane.Checked, " nie wysłanych ", "")
-        tytul_dok = tytul_dok & IIf(tytul_dok <> "", " oraz ", "") &
+        tytul_dok = tytul_dok & IIf(tytul_dok <> "" And CheckBox_Wyslane.Checked, " oraz ", "") &
         IIf(CheckBox_Wyslane.Checked, " wysłanych " & IIf(DTP_DataWysylki.Checked, " (z dnia " & Format(DTP_DataWysylki.Value, "yyyy-MM-dd") & ")", ""), "")
 
         pw_Array.Add(New String() {"Tytul",
