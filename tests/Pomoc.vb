@@ -66,8 +66,9 @@ Module Pomoc
     ''' <summary>The file dialog: the path typed in, then "Open".</summary>
     Function Plik(ByVal sciezka As String) As Func(Of Form, Boolean)
         Return Function(o)
-                   If Nazwa_Pliku(o) Is Nothing Then Return False
-                   Nazwa_Pliku(o).Text = sciezka
+                   Dim nazwa As ComboBox = Nazwa_Pliku(o)
+                   If nazwa Is Nothing Then Return False
+                   nazwa.Text = sciezka
                    Return Klik(o, "Open")
                End Function
     End Function

@@ -89,8 +89,7 @@ Public Module Module_JK_ODS2DataSet
                     dziecko.NodeType = XmlNodeType.SignificantWhitespace Then
                 wynik.Append(dziecko.Value)
             ElseIf dziecko.NamespaceURI = NS_Text AndAlso dziecko.LocalName = "s" Then
-                Dim ile As String = CType(dziecko, XmlElement).GetAttribute("c", NS_Text)
-                wynik.Append(" "c, If(ile = "", 1, CInt(ile)))
+                wynik.Append(" "c, Powtorzenia(dziecko, "c", NS_Text))
             ElseIf dziecko.NamespaceURI = NS_Text AndAlso dziecko.LocalName = "tab" Then
                 wynik.Append(vbTab)
             ElseIf dziecko.NamespaceURI = NS_Text AndAlso dziecko.LocalName = "line-break" Then
@@ -102,8 +101,9 @@ Public Module Module_JK_ODS2DataSet
         Return wynik.ToString()
     End Function
 
-    Private Function Powtorzenia(ByVal _Wezel As XmlNode, ByVal _Atrybut As String) As Integer
-        Dim ile As String = CType(_Wezel, XmlElement).GetAttribute(_Atrybut, NS_Table)
+    ''' <summary>How many times the element stands, from its count attribute; 1 where it has none.</summary>
+    Private Function Powtorzenia(ByVal _Wezel As XmlNode, ByVal _Atrybut As String, Optional ByVal _NS As String = NS_Table) As Integer
+        Dim ile As String = CType(_Wezel, XmlElement).GetAttribute(_Atrybut, _NS)
         Return If(ile = "", 1, CInt(ile))
     End Function
 End Module

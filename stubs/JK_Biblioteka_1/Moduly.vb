@@ -24,7 +24,8 @@ Public Module JK_Rejestry
     ''' </summary>
     Public Function Rejestr_Odczytaj(ByVal _Nazwa As String) As Object
         Using klucz As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\" & Application.ProductName)
-            If klucz IsNot Nothing AndAlso klucz.GetValue(_Nazwa) IsNot Nothing Then Return klucz.GetValue(_Nazwa)
+            Dim wartosc As Object = If(klucz Is Nothing, Nothing, klucz.GetValue(_Nazwa))
+            If wartosc IsNot Nothing Then Return wartosc
         End Using
         For Each par As String() In DGV_Par_Dodatkowe
             If par(0) = _Nazwa Then Return par(1)
