@@ -38,16 +38,17 @@ Public Class Form1
         While True
             If fileDialog.ShowDialog() = DialogResult.OK Then
                 If FileIO.FileSystem.FileExists(fileDialog.FileName) Then
+                    Dim file As IO.TextReader = Nothing
                     Try
                         Me.Refresh()
-                        Dim file As IO.TextReader = New IO.StreamReader(fileDialog.FileName)
+                        file = New IO.StreamReader(fileDialog.FileName)
                         JK_Biblioteka_1.module_jk_progres.JK_Progres_Pokaz_Center_Form(Me, progres)
 
                         progres.Label.Text = "Wczytywanie danych ..."
                         ' The header line is read only to detect the delimiter and is never
                         ' imported. More than one ";" field means a semicolon file; otherwise
                         ' lines are comma separated with quoted fields.
-                        Dim bufor() As String = file.ReadLine().Split(";".ToCharArray)
+                        Dim bufor() As String = Split(file.ReadLine(), ";")
 
                         If bufor.Length > 1 Then
                             ' Any exception ends the import, including ReadLine returning Nothing
@@ -91,6 +92,10 @@ Public Class Form1
                         JK_Biblioteka_1.Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga",
                                     "Błąd", "Błąd odczytu pliku!||" & ex.Message,
                                     "", "ICO_OK", "", "")
+                    Finally
+                        ' After a failed read too, the file is released and the progress window hidden.
+                        JK_Biblioteka_1.module_jk_progres.JK_Progres_Ukryj(progres)
+                        If file IsNot Nothing Then file.Close()
                     End Try
 
                     If UPS_array.Count > 0 Then
@@ -475,7 +480,7 @@ Public Class Form1
             ' Marks the parcel shipped by stamping every row with this tracking number, whatever
             ' the courier. A row is inserted, dated at midnight, only when the update reports 0
             ' rows.
-            If JK_Biblioteka_1.Module_JK_Tabele.Tabela_WykonajPolecenie("Update JK_Paczki_MELRATRA set Paczki_Data = '" & Now & "' where Paczki_List='" & Replace(TextBox_EAN.Text.Trim, "'", "''") & "'", False) = 0 Then
+            If JK_Biblioteka_1.Module_JK_Tabele.Tabela_WykonajPolecenie("Update JK_Paczki_MELRATRA set Paczki_Data = '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "' where Paczki_List='" & Replace(TextBox_EAN.Text.Trim, "'", "''") & "'", False) = 0 Then
                 JK_Biblioteka_1.Module_JK_Tabele.Tabela_Insert("JK_Paczki_MELRATRA", "Paczki_Data, Paczki_Kurier, Paczki_List, Paczki_ZK",
                                         "'" & Format(Now, "yyyy-MM-dd") & " 00:00:00','" &
                                         _Kurier & "','" &
@@ -554,7 +559,9 @@ Public Class Form1
                 ' This is a report selection formula, not SQL: fields in braces, cdate and isnull
                 ' are evaluated by the report. {@JK_Data} is a formula in the report file; unsent
                 ' rows are those where it gives '-brak-'.
-                sf = " ( {JK_Paczki_MELRATRA.Paczki_Data} = cdate('" & Format(DTP_DataWysylki.Value, "yyyy-MM-dd") & " 00:00:00') ) "
+                ' The same half-open day as the grid's, so parcels stamped with a time of day are printed.
+                sf = " ( {JK_Paczki_MELRATRA.Paczki_Data} >= cdate('" & Format(DTP_DataWysylki.Value, "yyyy-MM-dd") & " 00:00:00') and " &
+                     "{JK_Paczki_MELRATRA.Paczki_Data} < cdate('" & Format(DTP_DataWysylki.Value.AddDays(1), "yyyy-MM-dd") & " 00:00:00') ) "
             Else
                 sf = " ( not isnull({JK_Paczki_MELRATRA.Paczki_Data}) ) "
             End If
@@ -667,6 +674,7 @@ Public Class Form1
     ''' </summary>
     Function konwertuj(ByRef _par As String) As String
         Dim i2 As Integer = InStr(_par, Chr(34))
+        If i2 = 0 Then Return _par
         Dim j2 As Integer = InStr(Mid(_par, i2 + 1), Chr(34))
 
         Dim ret As String = Mid(_par, 1, i2 - 1) & Replace(Mid(_par, i2 + 1, j2 - 1), ",", ".") & Mid(_par, i2 + j2 + 1)

@@ -44,6 +44,12 @@ Public Class Import
             Assert.Equal("Brak danych w pliku!" & vbCrLf & sciezka, Komunikaty.Single())
             Assert.False(ups.Checked Or ups.Enabled)
 
+            Dim zeroBajtow = Path.ChangeExtension(sciezka, ".pusty.csv")
+            File.WriteAllText(zeroBajtow, "")
+            Wczytaj(f, "Button_UPS", zeroBajtow, Komunikat)
+            Assert.Equal("Brak danych w pliku!" & vbCrLf & zeroBajtow, Komunikaty.Last())
+            Assert.False(ups.Checked Or ups.Enabled)
+
             Wczytaj(f, "Button_UPS", Plik_UPS(";", "", {"101", "1ZA"}))
             Assert.True(ups.Checked)
             Odpowiadaj(Sub() K(Of Button)(f, "Button_UPS").PerformClick(), Anuluj)

@@ -63,7 +63,7 @@ Public Class Lista
             "Formuła:  ( {@JK_Data} = '-brak-' ) ",
             "Parametr Tytul: Zestawienie pozycji  nie wysłanych ",
             "Raport: JK_Paczki_MELRATRA.rpt",
-            "Formuła:  ( {JK_Paczki_MELRATRA.Paczki_Data} = cdate('2026-03-10 00:00:00') ) ",
+            "Formuła:  ( {JK_Paczki_MELRATRA.Paczki_Data} >= cdate('2026-03-10 00:00:00') and {JK_Paczki_MELRATRA.Paczki_Data} < cdate('2026-03-11 00:00:00') ) ",
             "Parametr Tytul: Zestawienie pozycji  wysłanych  (z dnia 2026-03-10)",
             "Raport: JK_Paczki_MELRATRA.rpt",
             "Formuła:  ( not isnull({JK_Paczki_MELRATRA.Paczki_Data}) ) ",
