@@ -157,6 +157,10 @@ Public Class Form1
                         JK_Biblioteka_1.Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga",
                                     "Błąd", "Błąd odczytu pliku!||" & ex.Message,
                                     "", "ICO_OK", "", "")
+                    Catch ex As IndexOutOfRangeException
+                        ' A sheet with fewer than 21 columns is no DPD list: the no-data message follows.
+                    Finally
+                        JK_Biblioteka_1.module_jk_progres.JK_Progres_Ukryj(progres)
                     End Try
 
                     If DPD_array.Count > 0 Then

@@ -50,6 +50,12 @@ Public Class Import
             Assert.Equal("Brak danych w pliku!" & vbCrLf & zeroBajtow, Komunikaty.Last())
             Assert.False(ups.Checked Or ups.Enabled)
 
+            Dim wiersz = "<table:table-row><table:table-cell><text:p>1</text:p></table:table-cell></table:table-row>"
+            Dim arkusz = Plik_ODS(wiersz & wiersz)
+            Wczytaj(f, "Button_DPD", arkusz, Komunikat)
+            Assert.Equal("Brak danych w pliku!" & vbCrLf & arkusz, Komunikaty.Last())
+            Assert.False(Application.OpenForms.OfType(Of JK_Biblioteka_1.JK_Progres).Any(Function(p) p.Visible))
+
             Wczytaj(f, "Button_UPS", Plik_UPS(";", "", {"101", "1ZA"}))
             Assert.True(ups.Checked)
             Odpowiadaj(Sub() K(Of Button)(f, "Button_UPS").PerformClick(), Anuluj)

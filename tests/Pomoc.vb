@@ -115,11 +115,15 @@ Module Pomoc
             Function(p) "<table:table-row><table:table-cell table:number-columns-repeated=""3""/>" & komorka(p(1)) &
                 "<table:table-cell table:number-columns-repeated=""16""><text:p>x</text:p></table:table-cell>" & komorka(p(0)) &
                 "<table:table-cell table:number-columns-repeated=""1000""/></table:table-row>"
+        Return Plik_ODS(wiersz({"Zamowienie", "Numer"}) & String.Concat(paczki.Select(wiersz)) &
+            "<table:table-row table:number-rows-repeated=""3""><table:table-cell table:number-columns-repeated=""1024""/></table:table-row>")
+    End Function
+
+    ''' <summary>An .ods whose one sheet holds the given table:table-row elements.</summary>
+    Function Plik_ODS(ByVal wiersze As String) As String
         Dim tresc As String = "<office:document-content xmlns:office=""urn:oasis:names:tc:opendocument:xmlns:office:1.0"" " &
             "xmlns:table=""urn:oasis:names:tc:opendocument:xmlns:table:1.0"" xmlns:text=""urn:oasis:names:tc:opendocument:xmlns:text:1.0"">" &
-            "<office:body><office:spreadsheet><table:table table:name=""Arkusz1"">" & wiersz({"Zamowienie", "Numer"}) &
-            String.Concat(paczki.Select(wiersz)) &
-            "<table:table-row table:number-rows-repeated=""3""><table:table-cell table:number-columns-repeated=""1024""/></table:table-row>" &
+            "<office:body><office:spreadsheet><table:table table:name=""Arkusz1"">" & wiersze &
             "</table:table></office:spreadsheet></office:body></office:document-content>"
         Dim sciezka As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".ods")
         Using zip As New Compression.ZipArchive(File.Create(sciezka), Compression.ZipArchiveMode.Create)
