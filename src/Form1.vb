@@ -83,10 +83,6 @@ Public Class Form1
                             End While
 
                         End If
-                        JK_Biblioteka_1.module_jk_progres.JK_Progres_Ukryj(progres)
-
-                        file.Close()
-                        file = Nothing
 
                     Catch ex As IOException
                         JK_Biblioteka_1.Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga",
@@ -151,7 +147,6 @@ Public Class Form1
                             DPD_array.Add(New Object() {JK_Biblioteka_1.Module_JK_Funkcje.JK_Null(R.Item(20), ""), JK_Biblioteka_1.Module_JK_Funkcje.JK_Null(R.Item(3), "")})
                             Dopisz_Do_Bazy("DPD", JK_Biblioteka_1.Module_JK_Funkcje.JK_Null(R.Item(20), ""), JK_Biblioteka_1.Module_JK_Funkcje.JK_Null(R.Item(3), ""))
                         Next
-                        JK_Biblioteka_1.module_jk_progres.JK_Progres_Ukryj(progres)
 
                     Catch ex As IOException
                         JK_Biblioteka_1.Form_Komunikat_Module.Komunikat("Czerwone", "ICO_Uwaga",
