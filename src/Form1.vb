@@ -273,7 +273,7 @@ Public Class Form1
     Private Sub TextBox_EAN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox_EAN.KeyPress
         ' Enter starts the search only while at least one courier list is active; otherwise the
         ' code is just reselected for the next scan.
-        If e.KeyChar = Chr(13) Or e.KeyChar = vbCr Then
+        If e.KeyChar = vbCr Then
 
             If Button_Szukaj.Enabled Then
                 TextBox_EAN.Text = Replace(TextBox_EAN.Text, vbCrLf, "")
