@@ -672,12 +672,12 @@ Public Class Form1
     ''' quote is left.
     ''' </summary>
     Function konwertuj(ByRef _par As String) As String
-        Dim i2 As Integer = InStr(_par, Chr(34))
-        If i2 = 0 Then Return _par
-        Dim j2 As Integer = InStr(Mid(_par, i2 + 1), Chr(34))
+        Dim otwarcie As Integer = InStr(_par, ControlChars.Quote)
+        If otwarcie = 0 Then Return _par
+        Dim zamkniecie As Integer = InStr(Mid(_par, otwarcie + 1), ControlChars.Quote)
 
-        Dim ret As String = Mid(_par, 1, i2 - 1) & Replace(Mid(_par, i2 + 1, j2 - 1), ",", ".") & Mid(_par, i2 + j2 + 1)
-        If InStr(ret, Chr(34)) <> 0 Then ret = konwertuj(ret)
+        Dim ret As String = Mid(_par, 1, otwarcie - 1) & Replace(Mid(_par, otwarcie + 1, zamkniecie - 1), ",", ".") & Mid(_par, otwarcie + zamkniecie + 1)
+        If InStr(ret, ControlChars.Quote) <> 0 Then ret = konwertuj(ret)
         Return ret
     End Function
 
