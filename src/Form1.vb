@@ -131,17 +131,14 @@ Public Class Form1
                         Me.Refresh()
                         JK_Biblioteka_1.module_jk_progres.JK_Progres_Pokaz_Center_Form(Me, progres)
 
-                        Dim _DataSet_Pozycje As DataSet
-                        _DataSet_Pozycje = JK_Biblioteka_1.Module_JK_ODS2DataSet.JK_ODS2DataSet(fileDialog.FileName)
-
-                        Dim t As DataTable = _DataSet_Pozycje.Tables(0)
+                        Dim arkusz As DataTable = JK_Biblioteka_1.Module_JK_ODS2DataSet.JK_ODS2DataSet(fileDialog.FileName).Tables(0)
                         Dim rowIndex As Integer = 0
 
-                        progres.Label.Text = "Wczytywanie danych (" & rowIndex & " z " & t.Rows.Count & ")"
+                        progres.Label.Text = "Wczytywanie danych (" & rowIndex & " z " & arkusz.Rows.Count & ")"
 
-                        For Each R As DataRow In t.Rows
+                        For Each R As DataRow In arkusz.Rows
                             rowIndex += 1
-                            progres.Label.Text = "Wczytywanie danych (" & rowIndex & " z " & t.Rows.Count & ")"
+                            progres.Label.Text = "Wczytywanie danych (" & rowIndex & " z " & arkusz.Rows.Count & ")"
                             ' Same {order number, tracking number} layout as the UPS list, taken
                             ' from columns 20 and 3 of the first sheet. Empty cells become "".
                             DPD_array.Add(New Object() {JK_Biblioteka_1.Module_JK_Funkcje.JK_Null(R.Item(20), ""), JK_Biblioteka_1.Module_JK_Funkcje.JK_Null(R.Item(3), "")})
