@@ -339,10 +339,10 @@ Public Class Form1
         Dim tab As DataTable
 
         If CheckBox_UPS.Checked Then
-            For Each i As Object In UPS_array
+            For Each wpis As Object In UPS_array
                 ' Trimmed and case-insensitive comparison; the first matching entry wins.
-                If i(1).ToString.Trim.ToUpper = TextBox_EAN.Text.Trim.ToUpper Then
-                    ZK = i(0).ToString.Trim.ToUpper
+                If wpis(1).ToString.Trim.ToUpper = TextBox_EAN.Text.Trim.ToUpper Then
+                    ZK = wpis(0).ToString.Trim.ToUpper
                     Exit For
                 End If
             Next
@@ -351,9 +351,9 @@ Public Class Form1
         Dim ZK_DPD As String = ""
 
         If CheckBox_DPD.Checked Then
-            For Each i As Object In DPD_array
-                If i(1).ToString.Trim.ToUpper = TextBox_EAN.Text.Trim.ToUpper Then
-                    ZK_DPD = i(0).ToString.Trim.ToUpper
+            For Each wpis As Object In DPD_array
+                If wpis(1).ToString.Trim.ToUpper = TextBox_EAN.Text.Trim.ToUpper Then
+                    ZK_DPD = wpis(0).ToString.Trim.ToUpper
                     Exit For
                 End If
             Next
